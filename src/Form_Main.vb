@@ -76,7 +76,7 @@ Public Class Form_Main
             ' which lands in the Catch below and rolls back.
             For Each Lines As String In File
                 Dim Row() As String = Split(Lines, ",")
-                My.Computer.FileSystem.WriteAllBytes(My.Computer.FileSystem.SpecialDirectories.ProgramFiles & ".\" & Folder & ".\" & Row(1), Resource_UI.ResourceManager.GetObject(Row(0)), False)
+                My.Computer.FileSystem.WriteAllBytes(My.Computer.FileSystem.SpecialDirectories.ProgramFiles & ".\" & Folder & "\" & Row(1), Resource_UI.ResourceManager.GetObject(Row(0)), False)
             Next
             Call Display(30, "프로그램 그룹을 생성합니다.")
             My.Computer.FileSystem.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonPrograms) & ".\" & LinkGroup)
