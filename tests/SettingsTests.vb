@@ -11,12 +11,16 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub Uninstall_start_shows_제거_관리자()
+    Public Sub Uninstall_start_shows_제거_관리자_and_its_close_button_ends_it()
         Dim Uninstaller As Process = Process.Start(New ProcessStartInfo(GetType(Form_Main).Assembly.Location, "-uninstall") With {.UseShellExecute = False})
         Try
-            Assert.NotNull(Window("zenletro 제거 관리자"))
+            Dim Corner As Point? = Window("zenletro 제거 관리자")
+            Assert.True(Corner.HasValue)
+            Pump(Function() False, 1)
+            ClickAt(Corner.Value + New Size(304, 15)).WaitForExit()
+            Assert.True(Uninstaller.WaitForExit(10000))
         Finally
-            Uninstaller.Kill()
+            If Not Uninstaller.HasExited Then Uninstaller.Kill()
         End Try
     End Sub
 

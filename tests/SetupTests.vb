@@ -28,8 +28,13 @@ Public Class SetupTests
     ''' <summary>Starts the installer, clicks 설치 and waits for its last step.</summary>
     Private Shared Function Install() As Process
         Dim Installer As Process = Start(GetType(Form_Main).Assembly.Location, "")
-        ClickIn("zenletro 설치 관리자")
-        Assert.True(Pump(Function() State("firewall").Contains(Program & "\Sample.exe"), 60))
+        Try
+            ClickIn("zenletro 설치 관리자")
+            Assert.True(Pump(Function() State("firewall").Contains(Program & "\Sample.exe"), 60))
+        Catch
+            Installer.Kill()
+            Throw
+        End Try
         Pump(Function() False, 2)
         Return Installer
     End Function
@@ -37,10 +42,14 @@ Public Class SetupTests
     ''' <summary>Starts the uninstaller that the uninstall entry names, clicks 제거 and waits for it to end.</summary>
     Private Shared Function Uninstall() As TimeSpan
         Dim Uninstaller As Process = Start(Entry()("UninstallString").Split(""""c)(1), "-uninstall")
-        ClickIn("zenletro 제거 관리자")
-        Dim Watch As Stopwatch = Stopwatch.StartNew()
-        Assert.True(Uninstaller.WaitForExit(60000))
-        Return Watch.Elapsed
+        Try
+            ClickIn("zenletro 제거 관리자")
+            Dim Watch As Stopwatch = Stopwatch.StartNew()
+            Assert.True(Uninstaller.WaitForExit(60000))
+            Return Watch.Elapsed
+        Finally
+            If Not Uninstaller.HasExited Then Uninstaller.Kill()
+        End Try
     End Function
 
     <Fact>
