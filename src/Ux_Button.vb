@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The button of every form: it shows UxText with UxImage or UxIcon, takes the colour UxOver while the
 ''' mouse is over it, UxDown while the left button is down on it, UxUp once released and UxLeave once the
-''' mouse has left, and raises UxClick on a left click while it is enabled.
+''' mouse has left, and raises UxClick on a left click (a disabled control gets no mouse events).
 ''' </summary>
 Public Class Ux_Button
     Inherits Control
@@ -53,7 +53,7 @@ Public Class Ux_Button
 
     Protected Overrides Sub OnMouseClick(ByVal e As MouseEventArgs)
         MyBase.OnMouseClick(e)
-        If e.Button = MouseButtons.Left AndAlso Enabled Then RaiseEvent UxClick(Me)
+        If e.Button = MouseButtons.Left Then RaiseEvent UxClick(Me)
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)

@@ -64,7 +64,7 @@ Public Class FormTests
         Pump(Function() False, 0.5)
         Message.Ux_Ok.Enabled = False
         Click(Message.Ux_Ok)
-        Pump(Function() False, 0.5)
+        Pump(Function() False, 1)
         Assert.Equal(0, Clicks)
         Assert.False(Message.IsDisposed)
         Message.Ux_Ok.Enabled = True

@@ -26,9 +26,13 @@ Module Ui
         Return Target.PointToScreen(New Point(Target.Width \ 2, Target.Height \ 2))
     End Function
 
-    ''' <summary>Moves the pointer there once the window has had time to map, then clicks.</summary>
+    ''' <summary>Moves the pointer there once the window has had time to map, coming from beside it.</summary>
+    Private Function MoveTo(ByVal At As Point) As String
+        Return $"sleep 0.3 mousemove {At.X + 1} {At.Y} sleep 0.1 mousemove {At.X} {At.Y}"
+    End Function
+
     Public Function ClickAt(ByVal At As Point) As Process
-        Return Xdo($"sleep 0.3 mousemove {At.X + 1} {At.Y} sleep 0.1 mousemove {At.X} {At.Y} click 1")
+        Return Xdo(MoveTo(At) & " click 1")
     End Function
 
     Public Sub Click(ByVal Target As Control)
@@ -36,8 +40,7 @@ Module Ui
     End Sub
 
     Public Sub Press(ByVal Target As Form, ByVal Key As String)
-        Dim At As Point = Center(Target)
-        Xdo($"sleep 0.3 mousemove {At.X + 1} {At.Y} sleep 0.1 mousemove {At.X} {At.Y} key {Key}")
+        Xdo(MoveTo(Center(Target)) & " key " & Key)
     End Sub
 
     ''' <summary>Once a form of that type shows (a dialog's own loop keeps running), does the action on it.</summary>
