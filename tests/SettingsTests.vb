@@ -14,10 +14,7 @@ Public Class SettingsTests
     Public Sub Uninstall_start_shows_제거_관리자_and_its_close_button_ends_it()
         Dim Uninstaller As Process = Process.Start(New ProcessStartInfo(GetType(Form_Main).Assembly.Location, "-uninstall") With {.UseShellExecute = False})
         Try
-            Dim Corner As Point? = Window("zenletro 제거 관리자")
-            Assert.True(Corner.HasValue)
-            Pump(Function() False, 1)
-            ClickAt(Corner.Value + New Size(304, 15)).WaitForExit()
+            ClickIn("zenletro 제거 관리자", New Size(304, 15))
             Assert.True(Uninstaller.WaitForExit(10000))
         Finally
             If Not Uninstaller.HasExited Then Uninstaller.Kill()

@@ -18,18 +18,11 @@ Public Class SetupTests
         Return Process.Start(New ProcessStartInfo(Path, Arguments) With {.UseShellExecute = False, .WorkingDirectory = Work})
     End Function
 
-    Private Shared Sub ClickIn(ByVal Title As String)
-        Dim Corner As Point? = Window(Title)
-        Assert.True(Corner.HasValue, Title)
-        Pump(Function() False, 1)
-        ClickAt(Corner.Value + Ok).WaitForExit()
-    End Sub
-
     ''' <summary>Starts the installer, clicks 설치 and waits for its last step.</summary>
     Private Shared Function Install() As Process
         Dim Installer As Process = Start(GetType(Form_Main).Assembly.Location, "")
         Try
-            ClickIn("zenletro 설치 관리자")
+            ClickIn("zenletro 설치 관리자", Ok)
             Assert.True(Pump(Function() State("firewall").Contains(Program & "\Sample.exe"), 60))
         Catch
             Installer.Kill()
@@ -43,7 +36,7 @@ Public Class SetupTests
     Private Shared Function Uninstall() As TimeSpan
         Dim Uninstaller As Process = Start(Entry()("UninstallString").Split(""""c)(1), "-uninstall")
         Try
-            ClickIn("zenletro 제거 관리자")
+            ClickIn("zenletro 제거 관리자", Ok)
             Dim Watch As Stopwatch = Stopwatch.StartNew()
             Assert.True(Uninstaller.WaitForExit(60000))
             Return Watch.Elapsed
@@ -81,7 +74,7 @@ Public Class SetupTests
     Public Sub Run_starts_the_installed_program_and_closes_the_installer()
         Dim Installer As Process = Install()
         Try
-            ClickIn("zenletro 설치 관리자")
+            ClickIn("zenletro 설치 관리자", Ok)
             Assert.True(Installer.WaitForExit(20000))
             Assert.NotNull(Window("Sample App"))
         Finally

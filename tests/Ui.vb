@@ -68,6 +68,14 @@ Module Ui
         Return New Point(CInt(Found.Groups(1).Value), CInt(Found.Groups(2).Value))
     End Function
 
+    ''' <summary>Clicks at that offset in another process' window of that title, once it shows and has settled.</summary>
+    Public Sub ClickIn(ByVal Title As String, ByVal Offset As Size)
+        Dim Corner As Point? = Window(Title)
+        Assert.True(Corner.HasValue, Title)
+        Pump(Function() False, 1)
+        ClickAt(Corner.Value + Offset).WaitForExit()
+    End Sub
+
     ''' <summary>The state file of a stand-in in stubs/ (sc keeps "services", netsh keeps "firewall").</summary>
     Public Function State(ByVal Name As String) As String
         Dim Folder As String = If(Environment.GetEnvironmentVariable("STUBS_STATE"), IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".stubs"))
