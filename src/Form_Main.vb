@@ -120,8 +120,8 @@ Public Class Form_Main
     End Sub
     Private Sub UnInstall()
         Try
-            ' The first failing step skips every step after it without any message. During a
-            ' rollback this can leave later items in place.
+            ' The first failing step skips every step after it and shows a message. A rollback
+            ' skips what the failed install never made.
             Try
                 Delay(500)
                 Call Display(0, "제거를 준비중 입니다.")
@@ -133,7 +133,7 @@ Public Class Form_Main
                     Call Display(25, "서비스를 정지합니다.")
                     ServiceEnd(ServiceName)
                 End If
-                If ServiceFile.Length > 0 Then
+                If ServiceFile.Length > 0 AndAlso My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.ProgramFiles & ".\" & Folder & "\" & ServiceFile) Then
                     Call Display(40, "서비스를 해제합니다.")
                     ProcessRun(My.Computer.FileSystem.SpecialDirectories.ProgramFiles & ".\" & Folder & "\" & ServiceFile, "-uninstall")
                 End If
@@ -147,15 +147,16 @@ Public Class Form_Main
                 Call Display(70, "레지스트리 정보를 삭제합니다.")
                 DeleteData("SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\" & LinkGroup)
                 Call Display(85, "바로가기를 삭제합니다.")
-                My.Computer.FileSystem.DeleteDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonPrograms) & ".\" & LinkGroup, Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
-                My.Computer.FileSystem.DeleteFile(Environment.GetFolderPath(Environment.SpecialFolder.CommonDesktopDirectory) & ".\" & LinkName & ".lnk")
+                If My.Computer.FileSystem.DirectoryExists(Environment.GetFolderPath(Environment.SpecialFolder.CommonPrograms) & ".\" & LinkGroup) Then My.Computer.FileSystem.DeleteDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonPrograms) & ".\" & LinkGroup, Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
+                If My.Computer.FileSystem.FileExists(Environment.GetFolderPath(Environment.SpecialFolder.CommonDesktopDirectory) & ".\" & LinkName & ".lnk") Then My.Computer.FileSystem.DeleteFile(Environment.GetFolderPath(Environment.SpecialFolder.CommonDesktopDirectory) & ".\" & LinkName & ".lnk")
                 Call Display(90, "프로그램 폴더를 삭제합니다.")
                 My.Computer.FileSystem.DeleteDirectory(My.Computer.FileSystem.SpecialDirectories.ProgramFiles & ".\" & Folder, FileIO.DeleteDirectoryOption.DeleteAllContents)
                 Call Display(100, "제거를 완료 했습니다.")
             Catch
+                ShowMessage(Me, "알림", "프로그램 제거중 오류가 발생했습니다.", "제거를 중지합니다.", False)
             End Try
         Finally
-            ' This always runs, so the window closes itself even after a failed removal.
+            ' This always runs, so the window closes itself after the message of a failed removal.
             Ux_Close.Enabled = True
             Timer_End.Enabled = True
         End Try
@@ -186,7 +187,11 @@ Public Class Form_Main
                 Call UnInstall()
             End If
         Else
-            Picture_01.Image = SetOpacity(Resource_UI.zenletro, Opa)
+            Dim Faded As Image = Picture_01.Image
+            Using Logo As Image = Resource_UI.zenletro
+                Picture_01.Image = SetOpacity(Logo, Opa)
+            End Using
+            Faded.Dispose()
         End If
     End Sub
 End Class

@@ -97,6 +97,27 @@ Public Class SetupTests
     End Sub
 
     <Fact>
+    Public Sub Failed_uninstall_step_shows_the_message()
+        Dim Main As New Form_Main
+        Main.Show()
+        xInstall = False
+        Dim Lines As String() = Nothing
+        WhenOpen(Of Form_Message)(Sub(Message)
+                                      Lines = {Message.Label_Up.Text, Message.Label_01.Text, Message.Label_02.Text}
+                                      Press(Message, "Return")
+                                  End Sub)
+        Try
+            Click(Main.Ux_Ok)
+            Assert.True(Pump(Function() Main.Timer_End.Enabled, 60))
+            Main.Timer_End.Enabled = False
+            ' Nothing is installed, so deleting the program folder fails.
+            Assert.Equal({"알림", "프로그램 제거중 오류가 발생했습니다.", "제거를 중지합니다."}, Lines)
+        Finally
+            Main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Failed_install_shows_the_message_then_rolls_back()
         Dim Main As New Form_Main
         Main.Show()
