@@ -96,22 +96,27 @@ Public Class SetupTests
         Assert.False(IO.Directory.Exists(Program))
     End Sub
 
-    <Fact>
-    Public Sub Failed_uninstall_step_shows_the_message()
-        Dim Main As New Form_Main
-        Main.Show()
-        xInstall = False
+    ''' <summary>Clicks Ux_Ok of the shown form, and once its failed run has started Timer_End, stops it and returns the message's lines.</summary>
+    Private Shared Function FailedRun(ByVal Main As Form_Main) As String()
         Dim Lines As String() = Nothing
         WhenOpen(Of Form_Message)(Sub(Message)
                                       Lines = {Message.Label_Up.Text, Message.Label_01.Text, Message.Label_02.Text}
                                       Press(Message, "Return")
                                   End Sub)
+        Click(Main.Ux_Ok)
+        Assert.True(Pump(Function() Main.Timer_End.Enabled, 60))
+        Main.Timer_End.Enabled = False
+        Return Lines
+    End Function
+
+    <Fact>
+    Public Sub Failed_uninstall_step_shows_the_message()
+        Dim Main As New Form_Main
+        Main.Show()
+        xInstall = False
         Try
-            Click(Main.Ux_Ok)
-            Assert.True(Pump(Function() Main.Timer_End.Enabled, 60))
-            Main.Timer_End.Enabled = False
             ' Nothing is installed, so deleting the program folder fails.
-            Assert.Equal({"알림", "프로그램 제거중 오류가 발생했습니다.", "제거를 중지합니다."}, Lines)
+            Assert.Equal({"알림", "프로그램 제거중 오류가 발생했습니다.", "제거를 중지합니다."}, FailedRun(Main))
         Finally
             Main.Dispose()
         End Try
@@ -122,16 +127,8 @@ Public Class SetupTests
         Dim Main As New Form_Main
         Main.Show()
         File.Add("Broken")
-        Dim Lines As String() = Nothing
-        WhenOpen(Of Form_Message)(Sub(Message)
-                                      Lines = {Message.Label_Up.Text, Message.Label_01.Text, Message.Label_02.Text}
-                                      Press(Message, "Return")
-                                  End Sub)
         Try
-            Click(Main.Ux_Ok)
-            Assert.True(Pump(Function() Main.Timer_End.Enabled, 60))
-            Main.Timer_End.Enabled = False
-            Assert.Equal({"알림", "프로그램 설치중 오류가 발생했습니다.", "설치를 중지합니다."}, Lines)
+            Assert.Equal({"알림", "프로그램 설치중 오류가 발생했습니다.", "설치를 중지합니다."}, FailedRun(Main))
             Assert.True(Main.Ux_Close.Enabled)
             Assert.Null(Entry())
             Assert.DoesNotContain("SampleService", State("services"))
