@@ -7,7 +7,7 @@ Public Class FormTests
             Pump(Function() False, 0.5)
             Dim Before As Point = Shown.Location
             Dim At As Point = Center(Shown.Controls.Find("Label_Up", True)(0))
-            Dim Drag As Process = Xdo($"mousemove {At.X} {At.Y} mousedown 1 sleep 0.3 mousemove {At.X + 5} {At.Y + 5} sleep 0.3 mousemove {At.X + 45} {At.Y + 35} sleep 0.3 mouseup 1")
+            Dim Drag As Process = Xdo(MoveTo(At) & $" mousedown 1 sleep 0.3 mousemove {At.X + 5} {At.Y + 5} sleep 0.3 mousemove {At.X + 45} {At.Y + 35} sleep 0.3 mouseup 1")
             Pump(Function() Drag.HasExited, 5)
             Pump(Function() False, 0.3)
             Assert.Equal(New Point(Before.X + 40, Before.Y + 30), Shown.Location)

@@ -27,7 +27,7 @@ Module Ui
     End Function
 
     ''' <summary>Moves the pointer there once the window has had time to map, coming from beside it.</summary>
-    Private Function MoveTo(ByVal At As Point) As String
+    Public Function MoveTo(ByVal At As Point) As String
         Return $"sleep 0.3 mousemove {At.X + 1} {At.Y} sleep 0.1 mousemove {At.X} {At.Y}"
     End Function
 
