@@ -42,12 +42,12 @@ Public Class Form_Quetion
     ' Label Drag
     Private Sub Label_Up_MouseMove(sender As Object, e As MouseEventArgs) Handles Label_Up.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            xDrag(CInt(Me.Handle))
+            xDrag(Me.Handle)
         End If
     End Sub
     Private Sub Panel_Up_MouseMove(sender As Object, e As MouseEventArgs) Handles Panel_Up.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            xDrag(CInt(Me.Handle))
+            xDrag(Me.Handle)
         End If
     End Sub
     Private Sub Ux_Ok_UxClick(sender As Object) Handles Ux_Ok.UxClick
