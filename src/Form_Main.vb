@@ -74,8 +74,8 @@ Public Class Form_Main
             Call Display(20, "파일을 생성합니다.")
             ' Each entry is "resourceKey,targetName". An entry with no comma throws on Row(1),
             ' which lands in the Catch below and rolls back.
-            For Each Lines As String In File
-                Dim Row() As String = Split(Lines, ",")
+            For Each Entry As String In File
+                Dim Row() As String = Split(Entry, ",")
                 My.Computer.FileSystem.WriteAllBytes(My.Computer.FileSystem.SpecialDirectories.ProgramFiles & ".\" & Folder & "\" & Row(1), Resource_UI.ResourceManager.GetObject(Row(0)), False)
             Next
             Call Display(30, "프로그램 그룹을 생성합니다.")
