@@ -1,4 +1,4 @@
-''' <summary>Ux_Button, the dialogs and the window helpers (issue 3).</summary>
+''' <summary>Ux_Button, the dialogs and the window helpers.</summary>
 Public Class FormTests
     <Fact>
     Public Sub Title_bar_drags_each_form()

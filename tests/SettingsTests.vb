@@ -1,4 +1,4 @@
-''' <summary>Resources and settings (issue 4).</summary>
+''' <summary>Resources and settings.</summary>
 Public Class SettingsTests
     <Fact>
     Public Sub Installer_starts_with_the_ini_title_and_설치()

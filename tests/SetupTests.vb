@@ -1,4 +1,4 @@
-''' <summary>Install, run and uninstall, run as a user does: the installer is a process of its own (issue 5).</summary>
+''' <summary>Install, run and uninstall, run as a user does: the installer is a process of its own.</summary>
 Public Class SetupTests
     ''' <summary>Ux_Ok's centre in Form_Main: Panel_Out at (2, 2), Panel_Down at (0, 266), Ux_Ok at (242, 0), 74 × 30.</summary>
     Private Shared ReadOnly Ok As New Size(281, 283)
